@@ -148,9 +148,9 @@ Namespace NorthwindData.Implementation
     ''' object once and refers to it afterwards, so the cycle between Customer and its Orders does
     ''' not recurse.
     ''' </summary>
-    <Global.System.Serializable(), Global.System.Data.Objects.DataClasses.EdmEntityTypeAttribute(NamespaceName:="LightSwitchApplication", Name:="Customer"), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.LightSwitch.BuildTasks.CodeGen", "11.3.0.0"), Global.System.Runtime.Serialization.DataContract(IsReference:=True)> _
+    <Global.System.Serializable(), Global.System.Data.Entity.Core.Objects.DataClasses.EdmEntityTypeAttribute(NamespaceName:="LightSwitchApplication", Name:="Customer"), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.LightSwitch.BuildTasks.CodeGen", "11.3.0.0"), Global.System.Runtime.Serialization.DataContract(IsReference:=True)> _
     Public Class Customer
-        Inherits Global.System.Data.Objects.DataClasses.EntityObject
+        Inherits Global.System.Data.Entity.Core.Objects.DataClasses.EntityObject
         Implements Global.LightSwitchApplication.Customer.DetailsClass.IImplementation
 
 #Region "Primitive Properties"
@@ -158,7 +158,7 @@ Namespace NorthwindData.Implementation
         ''' <summary>
         ''' Entity key. IsNullable False marks it as required in the model.
         ''' </summary>
-        <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=True, IsNullable:=False), Global.System.Runtime.Serialization.DataMember()> _
+        <Global.System.Data.Entity.Core.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=True, IsNullable:=False), Global.System.Runtime.Serialization.DataMember()> _
         Public Property CustomerID() As String
             Get
                 Return _CustomerID
@@ -184,7 +184,7 @@ Namespace NorthwindData.Implementation
         ''' equality check and no check for Nothing. Assigning the same value still raises both
         ''' notifications.
         ''' </summary>
-        <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=False), Global.System.Runtime.Serialization.DataMember()> _
+        <Global.System.Data.Entity.Core.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=False), Global.System.Runtime.Serialization.DataMember()> _
         Public Property CompanyName() As String
             Get
                 Return _CompanyName
@@ -201,7 +201,7 @@ Namespace NorthwindData.Implementation
         ''' Optional column, so Nothing is allowed. Like the setters after it, this one raises
         ''' notifications even when the value is unchanged.
         ''' </summary>
-        <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
+        <Global.System.Data.Entity.Core.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
         Public Property ContactName() As String
             Get
                 Return _ContactName
@@ -214,7 +214,7 @@ Namespace NorthwindData.Implementation
             End Set
         End Property
         Private _ContactName As String
-        <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
+        <Global.System.Data.Entity.Core.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
         Public Property ContactTitle() As String
             Get
                 Return _ContactTitle
@@ -227,7 +227,7 @@ Namespace NorthwindData.Implementation
             End Set
         End Property
         Private _ContactTitle As String
-        <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
+        <Global.System.Data.Entity.Core.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
         Public Property Address() As String
             Get
                 Return _Address
@@ -240,7 +240,7 @@ Namespace NorthwindData.Implementation
             End Set
         End Property
         Private _Address As String
-        <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
+        <Global.System.Data.Entity.Core.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
         Public Property City() As String
             Get
                 Return _City
@@ -253,7 +253,7 @@ Namespace NorthwindData.Implementation
             End Set
         End Property
         Private _City As String
-        <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
+        <Global.System.Data.Entity.Core.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
         Public Property Region() As String
             Get
                 Return _Region
@@ -266,7 +266,7 @@ Namespace NorthwindData.Implementation
             End Set
         End Property
         Private _Region As String
-        <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
+        <Global.System.Data.Entity.Core.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
         Public Property PostalCode() As String
             Get
                 Return _PostalCode
@@ -279,7 +279,7 @@ Namespace NorthwindData.Implementation
             End Set
         End Property
         Private _PostalCode As String
-        <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
+        <Global.System.Data.Entity.Core.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
         Public Property Country() As String
             Get
                 Return _Country
@@ -292,7 +292,7 @@ Namespace NorthwindData.Implementation
             End Set
         End Property
         Private _Country As String
-        <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
+        <Global.System.Data.Entity.Core.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
         Public Property Phone() As String
             Get
                 Return _Phone
@@ -305,7 +305,7 @@ Namespace NorthwindData.Implementation
             End Set
         End Property
         Private _Phone As String
-        <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
+        <Global.System.Data.Entity.Core.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=False, IsNullable:=True), Global.System.Runtime.Serialization.DataMember()> _
         Public Property Fax() As String
             Get
                 Return _Fax
@@ -328,18 +328,18 @@ Namespace NorthwindData.Implementation
         ''' out of XML and SOAP serialization, while DataMember keeps it in data contract
         ''' serialization.
         ''' </summary>
-        <Global.System.Data.Objects.DataClasses.EdmRelationshipNavigationPropertyAttribute("LightSwitchApplication", "FK_Orders_Customers", "Orders"), Global.System.Xml.Serialization.XmlIgnoreAttribute(), Global.System.Runtime.Serialization.DataMember(), Global.System.Xml.Serialization.SoapIgnore()> _
-        Public Property Orders() As Global.System.Data.Objects.DataClasses.EntityCollection(Of Order)
+        <Global.System.Data.Entity.Core.Objects.DataClasses.EdmRelationshipNavigationPropertyAttribute("LightSwitchApplication", "FK_Orders_Customers", "Orders"), Global.System.Xml.Serialization.XmlIgnoreAttribute(), Global.System.Runtime.Serialization.DataMember(), Global.System.Xml.Serialization.SoapIgnore()> _
+        Public Property Orders() As Global.System.Data.Entity.Core.Objects.DataClasses.EntityCollection(Of Order)
             Get
                 ' The relationship name and the role "Orders" must match the entity model, or
                 ' RelationshipManager cannot find the related end.
-                Return CType(Me, Global.System.Data.Objects.DataClasses.IEntityWithRelationships).RelationshipManager.GetRelatedCollection(Of Order)("LightSwitchApplication.FK_Orders_Customers", "Orders")
+                Return CType(Me, Global.System.Data.Entity.Core.Objects.DataClasses.IEntityWithRelationships).RelationshipManager.GetRelatedCollection(Of Order)("LightSwitchApplication.FK_Orders_Customers", "Orders")
             End Get
             Set
                 ' Nothing is ignored, so assigning Nothing keeps the current collection. Only a
                 ' non-Nothing collection reaches InitializeRelatedCollection.
                 If value IsNot Nothing Then
-                    CType(Me, Global.System.Data.Objects.DataClasses.IEntityWithRelationships).RelationshipManager.InitializeRelatedCollection(Of Order)("LightSwitchApplication.FK_Orders_Customers", "Orders", value)
+                    CType(Me, Global.System.Data.Entity.Core.Objects.DataClasses.IEntityWithRelationships).RelationshipManager.InitializeRelatedCollection(Of Order)("LightSwitchApplication.FK_Orders_Customers", "Orders", value)
                 End If
             End Set
         End Property

@@ -3,9 +3,9 @@ Option Explicit On
 Option Infer Off
 
 Imports System
-Imports System.Data.EntityClient
-Imports System.Data.Objects
-Imports System.Data.Objects.DataClasses
+Imports System.Data.Entity.Core.EntityClient
+Imports System.Data.Entity.Core.Objects
+Imports System.Data.Entity.Core.Objects.DataClasses
 
 Namespace NorthwindData.Implementation
     
