@@ -174,7 +174,9 @@ Namespace Microsoft.LightSwitch.ServerGenerated.Implementation
 
         Private context As TObjectContext
 
+        ''' <summary>Attaches the implementation to the data service it works for.</summary>
         Protected Sub New(dataService As IDataService)
+            DirectCast(dataService, IStateful).State.Implementation = Me
         End Sub
 
         ''' <summary>The context, made on first use with lazy loading on; an empty store gets its tables then.</summary>
@@ -231,7 +233,7 @@ Namespace Microsoft.LightSwitch.ServerGenerated.Implementation
             Dim state = DirectCast(service, IStateful).State
             state.DataWorkspace = dataWorkspace
             state.TypeMapping = typeMapping
-            state.Implementation = CreateDataServiceImplementation(service)
+            CreateDataServiceImplementation(service)
             RuntimeHelpers.RunClassConstructor(GetType(TDataService).GetNestedType("DetailsClass", BindingFlags.Public Or BindingFlags.NonPublic).TypeHandle)
             Return service
         End Function
