@@ -3,12 +3,13 @@ Imports LightSwitchApplication
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>Opens workspaces as the host does and adds rows of a test's own, with keys no other test uses.</summary>
+''' <summary>Opens workspaces as the host does and adds rows of a test's own, with keys no other test uses: the
+''' store lives as long as the test process, so a counter is enough.</summary>
 Module Store
     Private lastId As Integer
 
     Function NewCustomerID() As String
-        Return "T" & Threading.Interlocked.Increment(lastId).ToString(CultureInfo.InvariantCulture) & "-" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Return "T" & Threading.Interlocked.Increment(lastId).ToString(CultureInfo.InvariantCulture)
     End Function
 
     Function OpenData() As LightSwitchApplication.NorthwindData
