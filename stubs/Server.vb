@@ -143,7 +143,7 @@ Namespace Microsoft.LightSwitch.Server
         Private ReadOnly container As CompositionContainer
 
         Protected Sub New()
-            container = New CompositionContainer(New AssemblyCatalog(Me.GetType().Assembly))
+            container = New CompositionContainer(New AssemblyCatalog(Me.GetType().Assembly), True)
         End Sub
 
         Public Function CreateDataWorkspace() As TDataWorkspace Implements IApplication(Of TDataWorkspace).CreateDataWorkspace
@@ -174,6 +174,8 @@ Namespace Microsoft.LightSwitch.ServerGenerated.Implementation
 
         Private context As TObjectContext
 
+        Private Shared ReadOnly storeLock As New Object()
+
         ''' <summary>Attaches the implementation to the data service it works for.</summary>
         Protected Sub New(dataService As IDataService)
             DirectCast(dataService, IStateful).State.Implementation = Me
@@ -186,7 +188,9 @@ Namespace Microsoft.LightSwitch.ServerGenerated.Implementation
                     context = CreateObjectContext()
                     context.ContextOptions.LazyLoadingEnabled = True
                     context.MetadataWorkspace.LoadFromAssembly(Me.GetType().Assembly)
-                    If Not context.DatabaseExists() Then context.CreateDatabase()
+                    SyncLock storeLock
+                        If Not context.DatabaseExists() Then context.CreateDatabase()
+                    End SyncLock
                 End If
                 Return context
             End Get

@@ -13,6 +13,28 @@ Public Class DataServiceTests
         Assert.Empty(workspace.NorthwindData.Customers.Where(Function(c) c.CustomerID = "no such customer"))
     End Sub
 
+    ''' <summary>A host serves several clients at once: in a fresh application on an empty store, workspaces opened
+    ''' together all read.</summary>
+    <Fact>
+    Public Sub WorkspacesOpenedTogetherAtTheStartAllRead()
+        Dim fresh = AppDomain.CreateDomain("fresh start", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Try
+            fresh.DoCallBack(AddressOf ReadFromEightThreads)
+        Finally
+            AppDomain.Unload(fresh)
+        End Try
+    End Sub
+
+    Private Shared Sub ReadFromEightThreads()
+        Dim start As New Threading.Barrier(8)
+        Dim reads = Enumerable.Range(0, 8).Select(Function(i) Threading.Tasks.Task.Factory.StartNew(
+            Sub()
+                start.SignalAndWait()
+                OpenData().Customers.Count()
+            End Sub, Threading.Tasks.TaskCreationOptions.LongRunning)).ToArray()
+        Threading.Tasks.Task.WaitAll(reads)
+    End Sub
+
     <Fact>
     Public Sub TheSetsReturnTheStoredRowsAsEntities()
         Dim id = NewCustomerID()
