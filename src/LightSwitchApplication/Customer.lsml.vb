@@ -16,7 +16,7 @@ Namespace LightSwitchApplication
 		<System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.LightSwitch.BuildTasks.CodeGen", "11.3.0.0")>  _
 		<DebuggerNonUserCodeAttribute()>  _
 		Public Sub New()
-			Me.New(CType(Nothing,EntitySet(Of Customer)))
+			Me.New(Nothing)
 		End Sub
 		
 		<System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.LightSwitch.BuildTasks.CodeGen", "11.3.0.0")>  _

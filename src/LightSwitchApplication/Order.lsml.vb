@@ -21,9 +21,8 @@ Namespace LightSwitchApplication
 		<System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.LightSwitch.BuildTasks.CodeGen", "11.3.0.0")>  _
 		<DebuggerNonUserCodeAttribute()>  _
 		Public Sub New()
-			' The CType gives the Nothing a type, so this call resolves to the EntitySet overload
-			' rather than back to this constructor. The entity starts with no entity set.
-			Me.New(CType(Nothing,EntitySet(Of Order)))
+			' The entity starts with no entity set.
+			Me.New(Nothing)
 		End Sub
 		
 		<System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.LightSwitch.BuildTasks.CodeGen", "11.3.0.0")>  _

@@ -55,11 +55,10 @@ Namespace LightSwitchApplication.Implementation
             ' GetExecutingAssembly is the assembly holding this code, so the csdl, ssdl and msl
             ' resources must be embedded in that same assembly.
             Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
-            Dim implementation As NorthwindDataServiceImplementation = Me
             Dim dataSourceName As String = "NorthwindData"
             Dim metadataParts As String() = {"res://", assemblyName, "/NorthwindData.csdl|res://", assemblyName, "/NorthwindData.ssdl|res://", assemblyName, "/NorthwindData.msl"}
             ' System.Data.SqlClient selects the SQL Server provider for the connection.
-            Return New Global.NorthwindData.Implementation.NorthwindDataObjectContext(implementation.GetEntityConnectionString(dataSourceName, String.Concat(metadataParts), "System.Data.SqlClient", True))
+            Return New Global.NorthwindData.Implementation.NorthwindDataObjectContext(Me.GetEntityConnectionString(dataSourceName, String.Concat(metadataParts), "System.Data.SqlClient", True))
         End Function
 
         ''' <summary>
@@ -105,9 +104,7 @@ Namespace LightSwitchApplication.Implementation
 
         Protected Overrides Function CreateDataServiceImplementation(Of TDataService As IDataService)(dataService As TDataService) As IDataServiceImplementation
             If GetType(TDataService).Equals(GetType(Global.LightSwitchApplication.NorthwindDataService)) Then
-                ' This DirectCast to IDataService always succeeds, because TDataService is
-                ' constrained to IDataService.
-                Return New Global.LightSwitchApplication.Implementation.NorthwindDataServiceImplementation(DirectCast(dataService, IDataService))
+                Return New Global.LightSwitchApplication.Implementation.NorthwindDataServiceImplementation(dataService)
             End If
 
             Return MyBase.CreateDataServiceImplementation(dataService)
