@@ -366,7 +366,7 @@ Namespace NorthwindData.Implementation
         ''' </summary>
         Private __host As Microsoft.LightSwitch.Internal.IEntityImplementationHost
 
-        Private Sub __init(host As Microsoft.LightSwitch.Internal.IEntityImplementationHost) Implements Microsoft.LightSwitch.Internal.IEntityImplementation.Initialize
+        Private Sub Initialize(host As Microsoft.LightSwitch.Internal.IEntityImplementationHost) Implements Microsoft.LightSwitch.Internal.IEntityImplementation.Initialize
             __host = host
         End Sub
         Private ReadOnly Property Host As Microsoft.LightSwitch.Internal.IEntityImplementationHost Implements Microsoft.LightSwitch.Internal.IEntityImplementation.Host

@@ -286,7 +286,7 @@ Namespace NorthwindData.Implementation
             ' The base class is notified before the host, so Entity Framework listeners see the
             ' change first.
             MyBase.OnPropertyChanged(propertyName)
-            If (Not (__host Is Nothing)) Then
+            If (__host IsNot Nothing) Then
                 __host.RaisePropertyChanged(propertyName)
             End If
         End Sub
@@ -826,7 +826,7 @@ Namespace NorthwindData.Implementation
         ''' </summary>
         Protected Overrides Sub OnPropertyChanged(propertyName As String)
             MyBase.OnPropertyChanged(propertyName)
-            If (Not (__host Is Nothing)) Then
+            If (__host IsNot Nothing) Then
                 __host.RaisePropertyChanged(propertyName)
             End If
         End Sub
